@@ -13,7 +13,7 @@ Public Class frmMain
 
     ''' <summary>
     ''' Name of the module file Save writes to. Load sets it, Create Module sets it to the new name,
-    ''' and Delete Module sets it to Modules.
+    ''' and Delete Module sets it to modules.
     ''' </summary>
     Public m As String 'Used to show the selected module
 
@@ -96,7 +96,7 @@ Public Class frmMain
 
 
         'Save Modules File
-        m = "Modules"
+        m = "modules"
         Dim Stream As New FileStream("data/" & m & ".dll", FileMode.Create)
         Dim output As New StreamWriter(Stream)
 
@@ -142,7 +142,7 @@ Public Class frmMain
 
         Else
             lstDisplay.Items.Remove(lstDisplay.SelectedItem)
-            m = "Modules"
+            m = "modules"
             Dim Output As New FileStream("data/" & m & ".dll", FileMode.Create)
             Dim Write As New StreamWriter(Output)
             Dim o As Object

@@ -15,4 +15,21 @@ Public Class IntervalTests
         Assert.Equal(30, interval.prgTrack.Value)
     End Sub
 
+    <Fact>
+    Public Sub MovingTheSliderBelowOneSecondPutsItBackToOne()
+        interval.Show()
+        interval.barChange.Value = 0
+        Raise(interval.barChange, "OnScroll")
+        Assert.Equal(1, interval.barChange.Value)
+        Assert.Equal(10, interval.prgTrack.Value)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheIntervalInMillisecondsAndCloses()
+        interval.Show()
+        interval.barChange.Value = 8
+        interval.btnSave.PerformClick()
+        Assert.Equal({"8000"}, DataLines("timer"))
+        Assert.True(interval.IsDisposed)
+    End Sub
 End Class

@@ -21,4 +21,62 @@ Public Class ModuleEditorTests
         Assert.Equal("Please Select", editor.cmbModule.Text)
     End Sub
 
+    <Fact>
+    Public Sub LoadShowsTheChosenModulesMessages()
+        editor.cmbModule.Text = "Relaxation"
+        editor.btnLoad.PerformClick()
+        Assert.Equal(DataLines("Relaxation").OrderBy(Function(line) line), Shown())
+    End Sub
+
+    <Fact>
+    Public Sub LoadWithoutAModuleSaysSoAndLoadsNothing()
+        Assert.Equal("You must select a module to load!", Answer(AddressOf editor.btnLoad.PerformClick))
+        Assert.Empty(Shown())
+    End Sub
+
+    <Fact>
+    Public Sub AddMessageAddsWhatIsTyped()
+        Answer(AddressOf editor.btnAdd.PerformClick, "I sleep well")
+        Assert.Equal({"I sleep well"}, Shown())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteMessageRemovesTheSelectedOne()
+        editor.cmbModule.Text = "Confidence"
+        editor.btnLoad.PerformClick()
+        editor.lstDisplay.SelectedItem = "I believe in myself"
+        editor.btnDelete.PerformClick()
+        Assert.Equal({"I am confident", "I speak with ease"}, Shown())
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheListToTheModulesFile()
+        editor.cmbModule.Text = "Confidence"
+        editor.btnLoad.PerformClick()
+        Answer(AddressOf editor.btnAdd.PerformClick, "I act now")
+        editor.btnSave.PerformClick()
+        Assert.Equal({"I act now", "I am confident", "I believe in myself", "I speak with ease"}, DataLines("Confidence"))
+    End Sub
+
+    <Fact>
+    Public Sub CreateModuleAddsItToTheIndexAndSaveWritesItsFile()
+        Answer(AddressOf editor.btnSubmit.PerformClick, "Focus")
+        Assert.Equal({"Confidence", "Focus", "Relaxation"}, DataLines("modules"))
+        Assert.Contains("Focus", editor.cmbModule.Items.Cast(Of String)())
+        Answer(AddressOf editor.btnAdd.PerformClick, "I finish what I start")
+        editor.btnSave.PerformClick()
+        Assert.Equal({"I finish what I start"}, DataLines("Focus"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteModuleListsTheIndexThenRemovesTheSelectedName()
+        editor.btnDownload.PerformClick()
+        Assert.Equal({"Confidence", "Relaxation"}, Shown())
+        Assert.Equal("Delete", editor.btnDownload.Text)
+        editor.lstDisplay.SelectedItem = "Confidence"
+        editor.btnDownload.PerformClick()
+        Assert.Equal({"Relaxation"}, DataLines("modules"))
+        Assert.Equal({"Relaxation"}, editor.cmbModule.Items.Cast(Of String)())
+        Assert.Equal("Delete Module", editor.btnDownload.Text)
+    End Sub
 End Class

@@ -18,4 +18,23 @@ Public Class NESubTests
         Assert.True(flasher.Timer1.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub FlashesEachMessageInTurnWhileStartedAndClosesOnStop()
+        WriteData("runstat", "start")
+        WriteData("modsel", "Relaxation")
+        Dim flasher = OpenSub()
+        Dim flashed As New List(Of String)
+        For tick = 1 To 5
+            Raise(flasher.Timer1, "OnTick")
+            flashed.Add(flasher.lblTest.Text)
+            Raise(flasher.Timer2, "OnTick")
+            Assert.Equal("", flasher.lblTest.Text)
+        Next
+        Dim messages = DataLines("Relaxation")
+        Assert.Equal(messages.Concat({"", messages(0)}), flashed)
+
+        WriteData("runstat", "stop")
+        Raise(flasher.Timer1, "OnTick")
+        Assert.True(flasher.IsDisposed)
+    End Sub
 End Class
