@@ -1,5 +1,4 @@
 using System;
-using System.ComponentModel;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
@@ -41,9 +40,14 @@ namespace NEFull.Tests
 			main.Show();
 		}
 
+		object Item(string name)
+		{
+			return typeof(frmMain).GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(main);
+		}
+
 		void Use(string item)
 		{
-			object target = typeof(frmMain).GetField(item, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(main);
+			object target = Item(item);
 			if (target is MenuItem menu)
 				menu.PerformClick();
 			else
@@ -52,7 +56,7 @@ namespace NEFull.Tests
 
 		bool Enabled(string item)
 		{
-			return ((MenuItem)typeof(frmMain).GetField(item, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(main)).Enabled;
+			return ((MenuItem)Item(item)).Enabled;
 		}
 
 		string RunStat()
