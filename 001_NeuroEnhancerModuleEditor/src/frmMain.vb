@@ -13,7 +13,7 @@ Public Class frmMain
 
     ''' <summary>
     ''' Name of the module file Save writes to. Load sets it, Create Module sets it to the new name,
-    ''' and Delete Module sets it to modules.
+    ''' and Delete Module clears it. Save writes nothing while it is empty.
     ''' </summary>
     Public m As String 'Used to show the selected module
 
@@ -28,12 +28,15 @@ Public Class frmMain
     End Sub
 
     Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
-        m = cmbModule.Text
+        If cmbModule.Text <> "Please Select" Then m = cmbModule.Text
 
         'Error Checking - Make sure you are not trying to load ss "Please Select"
         If cmbModule.Text = "Please Select" Then
             Beep()
             MsgBox("You must select a module to load!")
+        ElseIf Not File.Exists("data/" & m & ".dll") Then
+            'A module just created has no file until Save writes it, so it loads empty
+            lstDisplay.Items.Clear()
         Else
             'Load selected module
             Dim Reader As StreamReader = File.OpenText("data/" & m & ".dll")
@@ -62,6 +65,12 @@ Public Class frmMain
     ''' saved in alphabetical order, not the order they were entered.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If m = "" Then
+            Beep()
+            MsgBox("You must load or create a module to save!")
+            Exit Sub
+        End If
+
         'Select File
         Dim Stream As New FileStream("data/" & m & ".dll", FileMode.Create)
         Dim output As New StreamWriter(Stream)
@@ -92,7 +101,7 @@ Public Class frmMain
 
         'Enter new module to end of list
         Dim NewLine As String = InputBox("Enter Your New Message")
-        lstDisplay.Items.Add(NewLine)
+        If NewLine <> "" Then lstDisplay.Items.Add(NewLine)
 
 
         'Save Modules File
@@ -159,6 +168,9 @@ Public Class frmMain
             btnDownload.Text = "Delete Module"
 
         End If
+
+        'The list no longer shows a module's messages, so Save has none to write
+        m = ""
     End Sub
 
 

@@ -63,6 +63,9 @@ Public Class ModuleEditorTests
         Answer(AddressOf editor.btnSubmit.PerformClick, "Focus")
         Assert.Equal({"Confidence", "Focus", "Relaxation"}, DataLines("modules"))
         Assert.Contains("Focus", editor.cmbModule.Items.Cast(Of String)())
+        editor.cmbModule.Text = "Focus"
+        editor.btnLoad.PerformClick()
+        Assert.Empty(Shown())
         Answer(AddressOf editor.btnAdd.PerformClick, "I finish what I start")
         editor.btnSave.PerformClick()
         Assert.Equal({"I finish what I start"}, DataLines("Focus"))
@@ -78,5 +81,7 @@ Public Class ModuleEditorTests
         Assert.Equal({"Relaxation"}, DataLines("modules"))
         Assert.Equal({"Relaxation"}, editor.cmbModule.Items.Cast(Of String)())
         Assert.Equal("Delete Module", editor.btnDownload.Text)
+        Assert.Equal("You must load or create a module to save!", Answer(AddressOf editor.btnSave.PerformClick))
+        Assert.Equal({"Relaxation"}, DataLines("modules"))
     End Sub
 End Class
