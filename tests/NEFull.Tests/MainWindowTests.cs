@@ -6,7 +6,6 @@ using System.Reflection;
 using System.Runtime.Serialization;
 using System.Threading;
 using System.Windows.Forms;
-using Utility.ModifyRegistry;
 using Xunit;
 
 namespace NEFull.Tests
@@ -36,7 +35,6 @@ namespace NEFull.Tests
 			typeof(Form).GetConstructor(Type.EmptyTypes).Invoke(main, null);
 			typeof(frmMain).GetMethod("InitializeComponent", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(main, null);
 			main.NeuroEnhancer.Icon = main.Icon;
-			new ModifyRegistry();
 			main.Show();
 		}
 
