@@ -531,9 +531,8 @@ namespace NEFull
 			mnuFreq.Enabled = true;
 			btnStop.Visible = false;
 			btnStart.Visible = true;
-			Win32 Win32 = new Win32();
 			int hwnd = Win32.FindWindow(txtClsNm.Text, txtWndNm.Text);
-			int res = Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
+			Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
 
 		}
 
@@ -591,9 +590,8 @@ namespace NEFull
 			mnuFreq.Enabled = true;
 			btnStop.Visible = false;
 			btnStart.Visible = true;
-			Win32 Win32 = new Win32();
 			int hwnd = Win32.FindWindow(txtClsNm.Text, txtWndNm.Text);
-			int res = Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
+			Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
 			// Dispose repeats the stop and close steps. The second close finds no window if the
 			// first one worked.
 			this.Dispose();
@@ -605,9 +603,8 @@ namespace NEFull
 			mnuFreq.Enabled = true;
 			btnStop.Visible = false;
 			btnStart.Visible = true;
-			Win32 Win32 = new Win32();
 			int hwnd = Win32.FindWindow(txtClsNm.Text, txtWndNm.Text);
-			int res = Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
+			Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
 			Dispose();
 		}
 
@@ -622,9 +619,8 @@ namespace NEFull
 			mnuFreq.Enabled = true;
 			btnStop.Visible = false;
 			btnStart.Visible = true;
-			Win32 Win32 = new Win32();
 			int hwnd = Win32.FindWindow(txtClsNm.Text, txtWndNm.Text);
-			int res = Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
+			Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
 		}
 
 		protected void frmMain_Resize(object sender, System.EventArgs e)
@@ -794,9 +790,8 @@ namespace NEFull
               btnStop.Visible = false;
               btnStart.Visible = true;
               stop();
-              Win32 Win32 = new Win32();
               int hwnd = Win32.FindWindow(txtClsNm.Text, txtWndNm.Text);
-              int res = Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
+              Win32.SendMessage(hwnd, Win32.WM_SYSCOMMAND, Win32.SC_CLOSE, 0);
 
                 base.Dispose(disposing);
             }
