@@ -313,7 +313,7 @@ namespace NEFull
 			this.mnuModSel.Index = 3;
 			this.mnuModSel.Shortcut = System.Windows.Forms.Shortcut.CtrlM;
 			this.mnuModSel.Text = "Select Module";
-			this.mnuModSel.Click += new System.EventHandler(this.mnuModSel_Click_1);
+			this.mnuModSel.Click += new System.EventHandler(this.mnuModSel_Click);
 			// 
 			// mnuFreq
 			// 
@@ -428,20 +428,20 @@ namespace NEFull
 			this.Neuro.MenuItems.AddRange(new System.Windows.Forms.MenuItem[] {
 																				  this.mnuRestore,
 																				  this.mnuConExit});
-			this.Neuro.Popup += new System.EventHandler(this.ContextMenu1_Popup);
+			this.Neuro.Popup += new System.EventHandler(this.Neuro_Popup);
 			// 
 			// mnuRestore
 			// 
 			this.mnuRestore.DefaultItem = true;
 			this.mnuRestore.Index = 0;
 			this.mnuRestore.Text = "Restore";
-			this.mnuRestore.Click += new System.EventHandler(this.mnuRestore_Click_1);
+			this.mnuRestore.Click += new System.EventHandler(this.mnuRestore_Click);
 			// 
 			// mnuConExit
 			// 
 			this.mnuConExit.Index = 1;
 			this.mnuConExit.Text = "Exit";
-			this.mnuConExit.Click += new System.EventHandler(this.menuItem9_Click);
+			this.mnuConExit.Click += new System.EventHandler(this.mnuConExit_Click);
 			// 
 			// neError
 			// 
@@ -462,7 +462,7 @@ namespace NEFull
 			this.txtWndNm.TabIndex = 18;
 			this.txtWndNm.Text = "NESub";
 			this.txtWndNm.Visible = false;
-			this.txtWndNm.TextChanged += new System.EventHandler(this.textBox2_TextChanged);
+			this.txtWndNm.TextChanged += new System.EventHandler(this.txtWndNm_TextChanged);
 			// 
 			// picUpdate
 			// 
@@ -525,7 +525,7 @@ namespace NEFull
 		   public const int SC_CLOSE = 0xF060;
 		}
 
-		private void wilBur()
+		private void closeSub()
 		{
 			mnuModSel.Enabled = true;
 			mnuFreq.Enabled = true;
@@ -536,7 +536,7 @@ namespace NEFull
 
 		}
 
-		private void FormClosing(object sender, System.ComponentModel.CancelEventArgs e)
+		private void frmMain_Closing(object sender, System.ComponentModel.CancelEventArgs e)
 		{
 			mnuModSel.Enabled = true;
 			mnuFreq.Enabled = true;
@@ -572,13 +572,13 @@ namespace NEFull
 		{
 		}
 
-		private void ContextMenu1_Popup(object sender, System.EventArgs e)
+		private void Neuro_Popup(object sender, System.EventArgs e)
 		{
 
 	}
 
 
-		private void menuItem9_Click(object sender, System.EventArgs e)
+		private void mnuConExit_Click(object sender, System.EventArgs e)
 		{
 			// Dispose runs the override below, which also writes "stop" and closes the helper.
 			Dispose();
@@ -597,7 +597,7 @@ namespace NEFull
 			this.Dispose();
 		}
 
-		private void Wilbur()
+		private void closeSubAndExit()
 		{
 			mnuModSel.Enabled = true;
 			mnuFreq.Enabled = true;
@@ -627,7 +627,7 @@ namespace NEFull
 		{
 		}
 
-		private void mnuRestore_Click_1(object sender, System.EventArgs e)
+		private void mnuRestore_Click(object sender, System.EventArgs e)
 		{
 			// Restore and Send to Tray swap visibility, so the form and the tray icon are never
 			// shown together.
@@ -717,7 +717,7 @@ namespace NEFull
 
 		}
 
-		private void textBox2_TextChanged(object sender, System.EventArgs e)
+		private void txtWndNm_TextChanged(object sender, System.EventArgs e)
 		{
 
 		}
@@ -728,11 +728,6 @@ namespace NEFull
 		}
 
 		private void mnuModSel_Click(object sender, System.EventArgs e)
-		{
-			System.Diagnostics.Process.Start("NEModSel.exe");			
-		}
-
-		private void mnuModSel_Click_1(object sender, System.EventArgs e)
 		{
 			System.Diagnostics.Process.Start("NEModSel.exe");			
 		}
