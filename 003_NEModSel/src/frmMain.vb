@@ -22,7 +22,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         ' Only the exact placeholder is refused; typed text is saved even if no listed module
         ' matches.
