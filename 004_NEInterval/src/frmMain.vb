@@ -14,7 +14,7 @@ Partial Public Class frmMain
 	End Sub
 
 	Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		Call cmbRefresh()
+		Call barRefresh()
 	End Sub
 
 	Private Sub barChange_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles barChange.Scroll
@@ -36,8 +36,7 @@ Partial Public Class frmMain
 
 		' Stored in milliseconds: 5 ticks save 5000.
 		Dim strSet As String = barChange.Value * 1000
-		Dim setTimer As String = strSet.Trim
-		sw.WriteLine(setTimer)
+		sw.WriteLine(strSet)
 
 		sw.Close()
 		fs.Close()
@@ -46,16 +45,16 @@ Partial Public Class frmMain
 
 	End Sub
 
-	Sub cmbRefresh()
-		Dim value As StreamReader
-		value = File.OpenText("data\timer.dll")
-		Dim strLine As String = value.ReadLine
+	Sub barRefresh()
+		Dim reader As StreamReader
+		reader = File.OpenText("data\timer.dll")
+		Dim strLine As String = reader.ReadLine
 
 		' 5000 read back sets the slider to 5.
 		barChange.Value = CDbl(strLine) / 1000
 		prgTrack.Value = (barChange.Value * 10)
 
-		value.Close()
+		reader.Close()
 
 	End Sub
 
