@@ -22,7 +22,7 @@
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents btnSubmit As System.Windows.Forms.Button
-    Friend WithEvents btnDownload As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteModule As System.Windows.Forms.Button
     Friend WithEvents cmbModule As System.Windows.Forms.ComboBox
     Friend WithEvents lstDisplay As System.Windows.Forms.ListBox
 
@@ -39,7 +39,7 @@
         Me.btnAdd = New System.Windows.Forms.Button()
         Me.btnDelete = New System.Windows.Forms.Button()
         Me.btnSubmit = New System.Windows.Forms.Button()
-        Me.btnDownload = New System.Windows.Forms.Button()
+        Me.btnDeleteModule = New System.Windows.Forms.Button()
         Me.lstDisplay = New System.Windows.Forms.ListBox()
         Me.SuspendLayout()
         '
@@ -124,18 +124,18 @@
         Me.btnSubmit.TabIndex = 12
         Me.btnSubmit.Text = "Create Module"
         '
-        'btnDownload
+        'btnDeleteModule
         '
-        Me.btnDownload.BackColor = System.Drawing.Color.White
-        Me.btnDownload.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnDownload.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnDownload.ImageIndex = 7
-        Me.btnDownload.ImageList = Me.ImageList1
-        Me.btnDownload.Location = New System.Drawing.Point(0, 144)
-        Me.btnDownload.Name = "btnDownload"
-        Me.btnDownload.Size = New System.Drawing.Size(121, 28)
-        Me.btnDownload.TabIndex = 13
-        Me.btnDownload.Text = "Delete Module"
+        Me.btnDeleteModule.BackColor = System.Drawing.Color.White
+        Me.btnDeleteModule.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnDeleteModule.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnDeleteModule.ImageIndex = 7
+        Me.btnDeleteModule.ImageList = Me.ImageList1
+        Me.btnDeleteModule.Location = New System.Drawing.Point(0, 144)
+        Me.btnDeleteModule.Name = "btnDeleteModule"
+        Me.btnDeleteModule.Size = New System.Drawing.Size(121, 28)
+        Me.btnDeleteModule.TabIndex = 13
+        Me.btnDeleteModule.Text = "Delete Module"
         '
         'lstDisplay
         '
@@ -151,7 +151,7 @@
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(376, 175)
-        Me.Controls.Add(Me.btnDownload)
+        Me.Controls.Add(Me.btnDeleteModule)
         Me.Controls.Add(Me.btnSubmit)
         Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.btnAdd)

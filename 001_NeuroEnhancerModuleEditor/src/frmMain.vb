@@ -131,23 +131,23 @@ Public Class frmMain
     ''' Choosing another module puts the button back to its first step.
     ''' </summary>
     Private Sub cmbModule_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbModule.SelectedIndexChanged
-        btnDownload.Text = "Delete Module"
+        btnDeleteModule.Text = "Delete Module"
     End Sub
 
     ''' <summary>
     ''' Two-click flow. The first click lists the index and relabels the button to Delete. The
     ''' second click removes the selected name and rewrites the index.
     ''' </summary>
-    Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
+    Private Sub btnDeleteModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteModule.Click
         'Get Module File Name
-        If btnDownload.Text = "Delete Module" Then
+        If btnDeleteModule.Text = "Delete Module" Then
             Dim Source As StreamReader = File.OpenText("data/modules.dll")
             lstDisplay.Items.Clear()
             Do While Source.Peek <> -1
                 lstDisplay.Items.Add(Source.ReadLine())
             Loop
             Source.Close()
-            btnDownload.Text = "Delete"
+            btnDeleteModule.Text = "Delete"
 
         Else
             lstDisplay.Items.Remove(lstDisplay.SelectedItem)
@@ -165,7 +165,7 @@ Public Class frmMain
             'Refresh cmb
             cmbRefresh()
 
-            btnDownload.Text = "Delete Module"
+            btnDeleteModule.Text = "Delete Module"
 
         End If
 

@@ -73,14 +73,14 @@ Public Class ModuleEditorTests
 
     <Fact>
     Public Sub DeleteModuleListsTheIndexThenRemovesTheSelectedName()
-        editor.btnDownload.PerformClick()
+        editor.btnDeleteModule.PerformClick()
         Assert.Equal({"Confidence", "Relaxation"}, Shown())
-        Assert.Equal("Delete", editor.btnDownload.Text)
+        Assert.Equal("Delete", editor.btnDeleteModule.Text)
         editor.lstDisplay.SelectedItem = "Confidence"
-        editor.btnDownload.PerformClick()
+        editor.btnDeleteModule.PerformClick()
         Assert.Equal({"Relaxation"}, DataLines("modules"))
         Assert.Equal({"Relaxation"}, editor.cmbModule.Items.Cast(Of String)())
-        Assert.Equal("Delete Module", editor.btnDownload.Text)
+        Assert.Equal("Delete Module", editor.btnDeleteModule.Text)
         Assert.Equal("You must load or create a module to save!", Answer(AddressOf editor.btnSave.PerformClick))
         Assert.Equal({"Relaxation"}, DataLines("modules"))
     End Sub
